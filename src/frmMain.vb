@@ -109,6 +109,7 @@ Public Class frmMain
         Dim strTAG As String
         Dim int表示順 As Integer
         Dim n As TreeNode
+        Dim nodes As New List(Of TreeNode)
 
         ' The root has key "0" and BunruiCD 0. Categories with PARENTCD 0 hang under it, and
         ' selecting it lists items with BUNRUICD 0.
@@ -123,17 +124,21 @@ Public Class frmMain
             int表示順 = CInt(dt.Rows(i).Item(4))
 
 
-            If intParentCD = 0 Then
-                n = rootNode.Nodes.Add(intBunruiCD.ToString, strName)
-            Else
-                ' A parent is found here only if it was added earlier, which means its BUNRUICD
-                ' must be lower than the child's. When Find returns an empty array, aryNode(0)
-                ' throws.
-                Dim aryNode() As TreeNode = Me.tvBunrui.Nodes.Find(intParentCD.ToString, True)
-                n = aryNode(0).Nodes.Add(intBunruiCD.ToString, strName)
-            End If
+            n = New TreeNode(strName)
+            n.Name = intBunruiCD.ToString
             n.Tag = New clsNodeItem(intBunruiCD, strName, intParentCD, strTAG, int表示順)
+            nodes.Add(n)
 
+        Next
+        ' Each node is hung under its parent once all nodes exist, so a parent with a higher
+        ' BUNRUICD than its child, as after a drag and drop, is found too.
+        For Each n In nodes
+            intParentCD = DirectCast(n.Tag, clsNodeItem).ParentCD
+            If intParentCD = 0 Then
+                rootNode.Nodes.Add(n)
+            Else
+                nodes.Find(Function(p) p.Name = intParentCD.ToString).Nodes.Add(n)
+            End If
         Next
     End Sub
     Private Function Select_Bunrui() As DataTable
@@ -143,8 +148,7 @@ Public Class frmMain
             .Append("SELECT P.BUNRUICD,P.NAME,P.PARENTCD,P.TAG,P.表示順 FROM M_BUNRUI AS P ")
             .Append(" LEFT JOIN M_BUNRUI AS C ")
             .Append(" ON (P.PARENTCD = C.BUNRUICD)")
-            ' Sorted by BUNRUICD first; InitTree relies on this to add each parent before its
-            ' children.
+            ' Sorted by BUNRUICD first, the order of sibling categories in the tree.
             .Append(" ORDER BY P.BUNRUICD,P.PARENTCD,P.表示順")
 
         End With
@@ -322,8 +326,7 @@ Public Class frmMain
                 statusText.Text = ""
                 MessageBox.Show("ブックマークファイルの作成が完了しました。", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 
-                ' Files were written under C:\ plus the node path. This opens the folder built
-                ' from the IEFILE ROOTDIR setting plus the root name instead.
+                ' Files were written under the IEFILE ROOTDIR setting plus the root name.
                 System.Diagnostics.Process.Start(m_IEFileDir & m_NodeRootName)
 
             End If
@@ -354,8 +357,8 @@ Public Class frmMain
         item = DirectCast(n.Tag, clsNodeItem)
 
         ' FullPath joins node texts with the tree's path separator, so categories become nested
-        ' folders. Example: a root named Root with child News gives C:\Root\News.
-        Dim dirpath As String = "C:\" & n.FullPath
+        ' folders. Example: ROOTDIR /tmp/ and a root named Root with child News give /tmp/Root/News.
+        Dim dirpath As String = m_IEFileDir & n.FullPath.Replace(tvBunrui.PathSeparator, IO.Path.DirectorySeparatorChar)
         IO.Directory.CreateDirectory(dirpath)
 
         ' The root's Name is "0", so items with BUNRUICD 0 go into the top folder.
@@ -366,7 +369,7 @@ Public Class frmMain
             ' throw, which ends the export in ExportIEBookMark's Catch.
             Dim filename As String = Convert.ToString(dt.Rows(i)("項目名")) & ".url"
             Dim filedata As String = Convert.ToString(dt.Rows(i)("URL"))
-            IO.File.WriteAllText(dirpath & "\" & filename, BookMarkData(filedata))
+            IO.File.WriteAllText(IO.Path.Combine(dirpath, filename), BookMarkData(filedata))
         Next
 
         Dim child As TreeNode
@@ -460,7 +463,8 @@ Public Class frmMain
             .Append("SELECT MAX(BUNRUICD) FROM M_BUNRUI ")
         End With
         dt = Select_Query(strSQL.ToString, C_BKCONN)
-        If dt.Rows.Count = 1 Then
+        ' MAX over an empty table gives one row holding NULL.
+        If dt.Rows.Count = 1 AndAlso Not IsDBNull(dt.Rows(0).Item(0)) Then
             Return CInt(dt.Rows(0).Item(0))
         End If
         Return 0
@@ -1283,7 +1287,9 @@ Public Class frmMain
         Show設定()
     End Sub
     Private Sub mnuヘルプ表示_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuヘルプ表示.Click
-
+        Dim f As New frmText
+        f.g_Text = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BookMarkSeiri.help.txt"))
+        f.ShowDialog()
     End Sub
     Private Sub mnuヘルプLicense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuヘルプLicense.Click
 
