@@ -24,10 +24,9 @@ Partial Class frmBunruiDetail
         Me.lblTAG = New System.Windows.Forms.Label()
         Me.txtTAG = New System.Windows.Forms.TextBox()
         Me.lbl表示順 = New System.Windows.Forms.Label()
-        Me.num表示順 = New System.Windows.Forms.NumericUpDown()
+        Me.txt表示順 = New System.Windows.Forms.TextBox()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
-        CType(Me.num表示順, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'lbl項目名
@@ -65,13 +64,12 @@ Partial Class frmBunruiDetail
         Me.lbl表示順.Size = New System.Drawing.Size(70, 20)
         Me.lbl表示順.Text = "表示順"
         '
-        'num表示順
+        'txt表示順
         '
-        Me.num表示順.Location = New System.Drawing.Point(90, 72)
-        Me.num表示順.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
-        Me.num表示順.Name = "num表示順"
-        Me.num表示順.Size = New System.Drawing.Size(80, 20)
-        Me.num表示順.TabIndex = 2
+        Me.txt表示順.Location = New System.Drawing.Point(90, 72)
+        Me.txt表示順.Name = "txt表示順"
+        Me.txt表示順.Size = New System.Drawing.Size(80, 20)
+        Me.txt表示順.TabIndex = 2
         '
         'btnOK
         '
@@ -100,7 +98,7 @@ Partial Class frmBunruiDetail
         Me.Controls.Add(Me.lblTAG)
         Me.Controls.Add(Me.txtTAG)
         Me.Controls.Add(Me.lbl表示順)
-        Me.Controls.Add(Me.num表示順)
+        Me.Controls.Add(Me.txt表示順)
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.btnCancel)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -109,7 +107,6 @@ Partial Class frmBunruiDetail
         Me.Name = "frmBunruiDetail"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "分類"
-        CType(Me.num表示順, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -119,7 +116,7 @@ Partial Class frmBunruiDetail
     Friend WithEvents lblTAG As System.Windows.Forms.Label
     Friend WithEvents txtTAG As System.Windows.Forms.TextBox
     Friend WithEvents lbl表示順 As System.Windows.Forms.Label
-    Friend WithEvents num表示順 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txt表示順 As System.Windows.Forms.TextBox
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
 End Class

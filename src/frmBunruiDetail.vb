@@ -9,13 +9,13 @@ Public Class frmBunruiDetail
     Private Sub frmBunruiDetail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         txt項目名.Text = g_項目名
         txtTAG.Text = g_TAG
-        num表示順.Value = g_表示順
+        txt表示順.Text = g_表示順.ToString
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         g_項目名 = txt項目名.Text
         g_TAG = txtTAG.Text
-        g_表示順 = CInt(num表示順.Value)
+        g_表示順 = CInt(Val(txt表示順.Text))
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 End Class

@@ -24,11 +24,10 @@ Partial Class frmSetting
         Me.lblROOTDIR = New System.Windows.Forms.Label()
         Me.txtROOTDIR = New System.Windows.Forms.TextBox()
         Me.lbl入力欄幅 = New System.Windows.Forms.Label()
-        Me.num入力欄幅 = New System.Windows.Forms.NumericUpDown()
+        Me.txt入力欄幅 = New System.Windows.Forms.TextBox()
         Me.lbl注意 = New System.Windows.Forms.Label()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
-        CType(Me.num入力欄幅, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'lblROOTNAME
@@ -66,13 +65,12 @@ Partial Class frmSetting
         Me.lbl入力欄幅.Size = New System.Drawing.Size(120, 20)
         Me.lbl入力欄幅.Text = "検索入力欄の幅"
         '
-        'num入力欄幅
+        'txt入力欄幅
         '
-        Me.num入力欄幅.Location = New System.Drawing.Point(140, 72)
-        Me.num入力欄幅.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
-        Me.num入力欄幅.Name = "num入力欄幅"
-        Me.num入力欄幅.Size = New System.Drawing.Size(80, 20)
-        Me.num入力欄幅.TabIndex = 2
+        Me.txt入力欄幅.Location = New System.Drawing.Point(140, 72)
+        Me.txt入力欄幅.Name = "txt入力欄幅"
+        Me.txt入力欄幅.Size = New System.Drawing.Size(80, 20)
+        Me.txt入力欄幅.TabIndex = 2
         '
         'lbl注意
         '
@@ -108,7 +106,7 @@ Partial Class frmSetting
         Me.Controls.Add(Me.lblROOTDIR)
         Me.Controls.Add(Me.txtROOTDIR)
         Me.Controls.Add(Me.lbl入力欄幅)
-        Me.Controls.Add(Me.num入力欄幅)
+        Me.Controls.Add(Me.txt入力欄幅)
         Me.Controls.Add(Me.lbl注意)
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.btnCancel)
@@ -118,7 +116,6 @@ Partial Class frmSetting
         Me.Name = "frmSetting"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "設定"
-        CType(Me.num入力欄幅, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -128,7 +125,7 @@ Partial Class frmSetting
     Friend WithEvents lblROOTDIR As System.Windows.Forms.Label
     Friend WithEvents txtROOTDIR As System.Windows.Forms.TextBox
     Friend WithEvents lbl入力欄幅 As System.Windows.Forms.Label
-    Friend WithEvents num入力欄幅 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txt入力欄幅 As System.Windows.Forms.TextBox
     Friend WithEvents lbl注意 As System.Windows.Forms.Label
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button

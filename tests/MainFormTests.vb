@@ -8,7 +8,7 @@ Public Class MainFormTests
         Dim d As frmBunruiDetail = DirectCast(f, frmBunruiDetail)
         d.txt項目名.Text = name
         d.txtTAG.Text = tag
-        d.num表示順.Value = order
+        d.txt表示順.Text = order.ToString
         d.btnOK.PerformClick()
     End Sub
 
@@ -286,9 +286,9 @@ Public Class MainFormTests
         Using main As frmMain = OpenMain()
             Using New DialogAnswers(Sub(f)
                                         Dim d As frmSetting = DirectCast(f, frmSetting)
-                                        shown = d.txtROOTNAME.Text & d.txtROOTDIR.Text & d.num入力欄幅.Value
+                                        shown = d.txtROOTNAME.Text & d.txtROOTDIR.Text & d.txt入力欄幅.Text
                                         d.txtROOTNAME.Text = "お気に入り"
-                                        d.num入力欄幅.Value = 300
+                                        d.txt入力欄幅.Text = "300"
                                         d.btnOK.PerformClick()
                                     End Sub)
                 main.toolツール設定.PerformClick()
