@@ -588,6 +588,8 @@ Public Class frmMain
     End Sub
 
     Private Sub dgvList_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvList.CellClick
+        ' Mono raises CellClick before it selects the clicked row, so the row is selected here first.
+        If e.RowIndex > -1 Then dgvList.Rows(e.RowIndex).Selected = True
         Set_明細()
     End Sub
     ''' <summary>

@@ -181,8 +181,8 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub DeleteBookmark_RemovesTheRowAndClearsTheDetail()
-        Dim itemCD As Integer = AddBookmark("消す", "http://x/")
         Dim kept As Integer = AddBookmark("残す", "http://y/")
+        Dim itemCD As Integer = AddBookmark("消す", "http://x/")
         Using main As frmMain = OpenMain()
             ShowDetail(main, 0, itemCD)
             Using New DialogAnswers(DialogAnswers.Yes)

@@ -159,7 +159,6 @@ Public MustInherit Class MainFormTestBase
     Protected Shared Sub ShowDetail(ByVal main As frmMain, ByVal bunruiCD As Integer, ByVal itemCD As Integer)
         main.tvBunrui.SelectedNode = FindNode(main, bunruiCD)
         Dim row As DataGridViewRow = main.dgvList.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(3).Value) = itemCD.ToString)
-        row.Selected = True
         CallPrivate(main, "dgvList_CellClick", main.dgvList, New DataGridViewCellEventArgs(0, row.Index))
     End Sub
 
