@@ -184,8 +184,9 @@ Public Class frmMain
         Dim tv As TreeView = DirectCast(sender, TreeView)
         tv.SelectedNode = DirectCast(e.Item, TreeNode)
         tv.Focus()
-        ' DoDragDrop returns only after the drop. A Move result means DragDrop has already added a
-        ' clone under the target, so the original is removed here to complete the move.
+        ' A Move result means DragDrop has already moved a clone under the target. Mono's DoDragDrop
+        ' returns at once with None, so DragDrop removes the original itself; removing it again here
+        ' does nothing.
         Dim data As DragDropEffects = tv.DoDragDrop(e.Item, DragDropEffects.All)
         If (data And DragDropEffects.Move) = DragDropEffects.Move Then
             'ドラッグ・アンド・ドロップ時にノードを移動した時は、ドラッグ・元のノードを削除する
@@ -260,6 +261,7 @@ Public Class frmMain
 
                 'ドロップ先のノードの子ノードに追加
                 targetNode.Nodes.Add(copySourceNode)
+                sourceNode.Remove()
                 ' Only ParentCD changes, but Update_Bunrui rewrites every column and stamps 登録日
                 ' with the current time.
                 copyitem.ParentCD = TargetItem.BunruiCD

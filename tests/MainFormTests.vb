@@ -107,9 +107,10 @@ Public Class MainFormTests
         Dim itemCD As Integer = AddBookmark("X", "http://x/")
         Using main As frmMain = OpenMain()
             Drop(main, FindNode(main, 1), FindNode(main, 2))
+            Assert.Same(FindNode(main, 2), FindNode(main, 1).Parent)
             Drop(main, itemCD, FindNode(main, 2))
             ' A category cannot go under its own descendant.
-            Drop(main, FindNode(main, 2), FindNode(main, 2).Nodes("1"))
+            Drop(main, FindNode(main, 2), FindNode(main, 1))
         End Using
         Assert.Equal({2L, 0L}, Db("SELECT PARENTCD FROM M_BUNRUI ORDER BY BUNRUICD").Rows.Cast(Of DataRow)().Select(Function(r) r(0)))
         Assert.Equal(2L, Db("SELECT BUNRUICD FROM T_KOMOKU").Rows(0)(0))
