@@ -61,6 +61,8 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Font = m_strFormFont
         tool検索Text.Width = CInt(m_SearchTextBoxWidth)
+        ' Mono lays an empty ToolStripTextBox out at the width of its text; the minimum keeps this width.
+        tool検索Text.TextBox.MinimumSize = New Size(CInt(m_SearchTextBoxWidth), 0)
 
         InitTree()
         Init一覧()
@@ -489,6 +491,7 @@ Public Class frmMain
                     Dim clsItem As New clsNodeItem(_intBunruiCD, .g_項目名, int親分類, .g_TAG, .g_表示順)
                     Insert_Bunrui(clsItem)
                     Dim n As TreeNode = tvBunrui.SelectedNode.Nodes.Add(_intBunruiCD.ToString, .g_項目名)
+                    n.Tag = clsItem
                     n.Expand()
                 End If
             End With
@@ -513,6 +516,7 @@ Public Class frmMain
                         Dim clsItem As New clsNodeItem(intBunruiCD, .g_項目名, parentCD, .g_TAG, .g_表示順)
                         Update_Bunrui(clsItem)
                         tvBunrui.SelectedNode.Text = .g_項目名
+                        tvBunrui.SelectedNode.Tag = clsItem
                     End If
                 End With
             End If
@@ -899,6 +903,9 @@ Public Class frmMain
             Dim itemCD As Integer = CInt(dgvDetail.Rows(12).Cells(0).Value)
             If MessageBox.Show("選択項目を削除してよろしいですか？", Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                 Delete_KomokuByItemCD(itemCD)
+                For Each r As DataGridViewRow In dgvList.Rows
+                    If CStr(r.Cells(3).Value) = itemCD.ToString Then dgvList.Rows.Remove(r) : Exit For
+                Next
 
                 dgvDetail.Rows.Clear()
             End If

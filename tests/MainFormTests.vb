@@ -40,7 +40,8 @@ Public Class MainFormTests
             Assert.Equal("国内", root.Nodes("1").Nodes("2").Text)
             Assert.Equal(4, main.dgvList.Columns.Count)
             Assert.Equal(1, main.dgvDetail.Columns.Count)
-            Assert.Equal(200, main.tool検索Text.Width)
+            ' The laid-out width of the search box, which Mono sizes by its text unless held.
+            Assert.Equal({200, 200}, {main.tool検索Text.TextBox.Width, main.tool検索Text.Bounds.Width})
         End Using
     End Sub
 
@@ -63,7 +64,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub Category_AddFromMenuAndTreeMenu_EditFromToolbar_DeleteWithItsChildren()
+    Public Sub Category_AddFromMenuAndTreeMenu_EditFromToolbar_DragInTheSameSession_DeleteWithItsChildren()
         Using main As frmMain = OpenMain()
             main.tvBunrui.SelectedNode = main.tvBunrui.Nodes(0)
             Using New DialogAnswers(Sub(f) FillBunrui(f, "ニュース", "news", 2))
@@ -90,8 +91,15 @@ Public Class MainFormTests
             Assert.Equal({"経済", "economy,株", "3", "0"}, {row("NAME"), row("TAG"), row("表示順"), row("PARENTCD")}.Select(Function(v) v.ToString))
             Assert.Equal("経済", FindNode(main, 1).Text)
 
-            AddBookmark("記事", "http://news/", 2)
-            main.tvBunrui.SelectedNode = FindNode(main, 1)
+            ' Categories added and renamed in this session are dragged without a restart.
+            Drop(main, AddBookmark("記事", "http://news/"), FindNode(main, 2))
+            Drop(main, FindNode(main, 2), main.tvBunrui.Nodes(0))
+            Drop(main, FindNode(main, 1), FindNode(main, 2))
+            Assert.Equal(2L, Db("SELECT BUNRUICD FROM T_KOMOKU").Rows(0)(0))
+            row = Db("SELECT * FROM M_BUNRUI WHERE BUNRUICD = 1").Rows(0)
+            Assert.Equal({"経済", "economy,株", "2"}, {row("NAME"), row("TAG"), row("PARENTCD")}.Select(Function(v) v.ToString))
+
+            main.tvBunrui.SelectedNode = FindNode(main, 2)
             Using New DialogAnswers(DialogAnswers.Yes, DialogAnswers.OK)
                 main.cm分類削除.PerformClick()
             End Using
@@ -181,7 +189,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub DeleteBookmark_RemovesTheRowAndClearsTheDetail()
+    Public Sub DeleteBookmark_RemovesTheRowFromTheDatabaseAndTheList_AndClearsTheDetail()
         Dim kept As Integer = AddBookmark("残す", "http://y/")
         Dim itemCD As Integer = AddBookmark("消す", "http://x/")
         Using main As frmMain = OpenMain()
@@ -190,6 +198,7 @@ Public Class MainFormTests
                 main.mnu項目削除.PerformClick()
             End Using
             Assert.Equal(0, main.dgvDetail.Rows.Count)
+            Assert.Equal({kept.ToString}, main.dgvList.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(3).Value)))
         End Using
         Assert.Equal(CLng(kept), Db("SELECT ItemCD FROM T_KOMOKU").Rows.Cast(Of DataRow)().Single()(0))
     End Sub

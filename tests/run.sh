@@ -5,7 +5,8 @@ set -uo pipefail
 cd "$(dirname "$0")"
 dotnet build -nologo -v q || exit 1
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-out=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/BookMarkSeiri.Tests.dll -parallel none 2>&1 | tee /dev/stderr)
+out=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/BookMarkSeiri.Tests.dll -parallel none 2>&1)
+printf '%s\n' "$out"
 summary=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' <<<"$out" | tail -n 1)
 if [ -z "$summary" ]; then
   echo "0 passed, 1 failed"
