@@ -643,6 +643,8 @@ Public Class frmMain
 
         With dgvDetail
             .Columns.Add("col" & .Columns.Count.ToString(), "値")
+            ' Rows stay in RowDetail order, which CellPainting, Edit項目 and Delete項目 read by index.
+            .Columns(0).SortMode = DataGridViewColumnSortMode.NotSortable
 
 
             For irep As Integer = 0 To .Columns.Count - 1
@@ -656,7 +658,8 @@ Public Class frmMain
     End Sub
     Private Sub Set_明細()
         ' Uses the first selected row; with FullRowSelect, a cell click selects its whole row.
-        ' Column 3 holds the hidden ItemCD.
+        ' Column 3 holds the hidden ItemCD. A header click with no row selected shows nothing.
+        If dgvList.SelectedRows.Count = 0 Then Exit Sub
         Dim itemCD As Integer = CInt(dgvList.Rows(dgvList.SelectedRows(0).Index).Cells(3).Value)
 
         Dim dt As DataTable = Select_KomokuByItemCD(itemCD)
@@ -664,6 +667,8 @@ Public Class frmMain
         Dim int重要度 As Integer
         With dgvDetail
             .Rows.Clear()
+            ' A bookmark deleted while its row is still listed, as after 分類 > 削除, adds no rows.
+            If dt.Rows.Count = 0 Then Exit Sub
             ' Example: a 548-pixel grid with 110-pixel row headers leaves 418 pixels for the value
             ' column.
             .Columns(0).Width = .Width - .RowHeadersWidth - 20
@@ -761,7 +766,7 @@ Public Class frmMain
 
 
         ' Values over 100 characters open in frmText; shorter values are edited in the cell.
-        If e.ColumnIndex > -1 Then
+        If e.ColumnIndex > -1 AndAlso e.RowIndex > -1 Then
             Dim value As String = CStr(dgvDetail.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
             If value IsNot Nothing AndAlso value.Length > 100 Then
                 Dim f As New frmText

@@ -60,6 +60,13 @@ Public Class MainFormTests
             Assert.Equal({"入門", "VB入門", "", "vb", "http://vb/", "", "高"}, rows.Cast(Of DataGridViewRow)().Take(7).Select(Function(r) CStr(r.Cells(0).Value)))
             ' Empty DESCRIPTION, AUTHOR and GENERATOR rows are hidden; KEYWORD has a value.
             Assert.Equal({False, True, False, False}, {rows(2).Visible, rows(3).Visible, rows(8).Visible, rows(9).Visible})
+
+            ' Header clicks: the detail keeps its row order, and the list's header with no row selected shows nothing.
+            CallPrivate(main.dgvDetail, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(0, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+            Assert.Equal({"入門", itemCD.ToString}, {CStr(rows(0).Cells(0).Value), CStr(rows(12).Cells(0).Value)})
+            main.dgvList.ClearSelection()
+            CallPrivate(main, "dgvList_CellClick", main.dgvList, New DataGridViewCellEventArgs(0, -1))
+            Assert.Equal(13, rows.Count)
         End Using
     End Sub
 
@@ -104,6 +111,9 @@ Public Class MainFormTests
                 main.cm分類削除.PerformClick()
             End Using
             Assert.Empty(main.tvBunrui.Nodes(0).Nodes)
+            ' The deleted category's bookmark, still listed, shows no detail when clicked.
+            CallPrivate(main, "dgvList_CellClick", main.dgvList, New DataGridViewCellEventArgs(0, 0))
+            Assert.Equal(0, main.dgvDetail.Rows.Count)
         End Using
         Assert.Equal(0L, Db("SELECT (SELECT COUNT(*) FROM M_BUNRUI) + (SELECT COUNT(*) FROM T_KOMOKU)").Rows(0)(0))
     End Sub
@@ -209,6 +219,8 @@ Public Class MainFormTests
         Db("UPDATE T_KOMOKU SET BODY = @p0", New String("あ"c, 101))
         Using main As frmMain = OpenMain()
             ShowDetail(main, 0, itemCD)
+            ' A double click on the column header opens nothing.
+            CallPrivate(main, "dgvDetail_CellDoubleClick", main.dgvDetail, New DataGridViewCellEventArgs(0, -1))
             Dim shown As String = Nothing
             Using New DialogAnswers(Sub(f)
                                         Dim d As frmText = DirectCast(f, frmText)
