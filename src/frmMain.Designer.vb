@@ -34,7 +34,7 @@ Partial Class frmMain
         Me.mnu項目追加 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnu項目編集 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnu項目削除 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnu項目区分1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.mnu項目区切1 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnu項目URL = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnu出力 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnu出力IE = New System.Windows.Forms.ToolStripMenuItem()
@@ -65,13 +65,13 @@ Partial Class frmMain
         Me.tool検索Btn = New System.Windows.Forms.ToolStripButton()
         Me.tool検索区切1 = New System.Windows.Forms.ToolStripSeparator()
         Me.tool項目URL = New System.Windows.Forms.ToolStripButton()
-        Me.PenelTop = New System.Windows.Forms.Panel()
+        Me.PanelTop = New System.Windows.Forms.Panel()
         Me.dgvList = New System.Windows.Forms.DataGridView()
         Me.cm項目 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cm項目追加 = New System.Windows.Forms.ToolStripMenuItem()
         Me.cm項目編集 = New System.Windows.Forms.ToolStripMenuItem()
         Me.cm項目削除 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.cm項目区分1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.cm項目区切1 = New System.Windows.Forms.ToolStripSeparator()
         Me.cm項目URL = New System.Windows.Forms.ToolStripMenuItem()
         Me.Splitter1 = New System.Windows.Forms.Splitter()
         Me.PanelLeft = New System.Windows.Forms.Panel()
@@ -87,7 +87,7 @@ Partial Class frmMain
         Me.dgvDetail = New System.Windows.Forms.DataGridView()
         Me.mnuBar.SuspendLayout()
         Me.ToolBar.SuspendLayout()
-        Me.PenelTop.SuspendLayout()
+        Me.PanelTop.SuspendLayout()
         CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.cm項目.SuspendLayout()
         Me.PanelLeft.SuspendLayout()
@@ -135,7 +135,7 @@ Partial Class frmMain
         '
         'mnu項目
         '
-        Me.mnu項目.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu項目追加, Me.mnu項目編集, Me.mnu項目削除, Me.mnu項目区分1, Me.mnu項目URL})
+        Me.mnu項目.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu項目追加, Me.mnu項目編集, Me.mnu項目削除, Me.mnu項目区切1, Me.mnu項目URL})
         Me.mnu項目.Name = "mnu項目"
         Me.mnu項目.Size = New System.Drawing.Size(57, 20)
         Me.mnu項目.Text = "項目(&K)"
@@ -161,10 +161,10 @@ Partial Class frmMain
         Me.mnu項目削除.Size = New System.Drawing.Size(152, 22)
         Me.mnu項目削除.Text = "削除(&D)"
         '
-        'mnu項目区分1
+        'mnu項目区切1
         '
-        Me.mnu項目区分1.Name = "mnu項目区分1"
-        Me.mnu項目区分1.Size = New System.Drawing.Size(149, 6)
+        Me.mnu項目区切1.Name = "mnu項目区切1"
+        Me.mnu項目区切1.Size = New System.Drawing.Size(149, 6)
         '
         'mnu項目URL
         '
@@ -388,14 +388,14 @@ Partial Class frmMain
         Me.tool項目URL.Size = New System.Drawing.Size(23, 22)
         Me.tool項目URL.Text = "ToolStripButton1"
         '
-        'PenelTop
+        'PanelTop
         '
-        Me.PenelTop.Controls.Add(Me.dgvList)
-        Me.PenelTop.Dock = System.Windows.Forms.DockStyle.Top
-        Me.PenelTop.Location = New System.Drawing.Point(210, 49)
-        Me.PenelTop.Name = "PenelTop"
-        Me.PenelTop.Size = New System.Drawing.Size(548, 144)
-        Me.PenelTop.TabIndex = 24
+        Me.PanelTop.Controls.Add(Me.dgvList)
+        Me.PanelTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.PanelTop.Location = New System.Drawing.Point(210, 49)
+        Me.PanelTop.Name = "PanelTop"
+        Me.PanelTop.Size = New System.Drawing.Size(548, 144)
+        Me.PanelTop.TabIndex = 24
         '
         'dgvList
         '
@@ -416,7 +416,7 @@ Partial Class frmMain
         '
         'cm項目
         '
-        Me.cm項目.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cm項目追加, Me.cm項目編集, Me.cm項目削除, Me.cm項目区分1, Me.cm項目URL})
+        Me.cm項目.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cm項目追加, Me.cm項目編集, Me.cm項目削除, Me.cm項目区切1, Me.cm項目URL})
         Me.cm項目.Name = "ContextMenu"
         Me.cm項目.Size = New System.Drawing.Size(121, 98)
         '
@@ -441,10 +441,10 @@ Partial Class frmMain
         Me.cm項目削除.Size = New System.Drawing.Size(120, 22)
         Me.cm項目削除.Text = "削除"
         '
-        'cm項目区分1
+        'cm項目区切1
         '
-        Me.cm項目区分1.Name = "cm項目区分1"
-        Me.cm項目区分1.Size = New System.Drawing.Size(117, 6)
+        Me.cm項目区切1.Name = "cm項目区切1"
+        Me.cm項目区切1.Size = New System.Drawing.Size(117, 6)
         '
         'cm項目URL
         '
@@ -562,7 +562,7 @@ Partial Class frmMain
         Me.ClientSize = New System.Drawing.Size(758, 479)
         Me.Controls.Add(Me.dgvDetail)
         Me.Controls.Add(Me.Splitter2)
-        Me.Controls.Add(Me.PenelTop)
+        Me.Controls.Add(Me.PanelTop)
         Me.Controls.Add(Me.Splitter1)
         Me.Controls.Add(Me.PanelLeft)
         Me.Controls.Add(Me.StatusBar)
@@ -575,7 +575,7 @@ Partial Class frmMain
         Me.mnuBar.PerformLayout()
         Me.ToolBar.ResumeLayout(False)
         Me.ToolBar.PerformLayout()
-        Me.PenelTop.ResumeLayout(False)
+        Me.PanelTop.ResumeLayout(False)
         CType(Me.dgvList, System.ComponentModel.ISupportInitialize).EndInit()
         Me.cm項目.ResumeLayout(False)
         Me.PanelLeft.ResumeLayout(False)
@@ -589,7 +589,7 @@ Partial Class frmMain
     End Sub
     Friend WithEvents mnuBar As System.Windows.Forms.MenuStrip
     Friend WithEvents ToolBar As System.Windows.Forms.ToolStrip
-    Friend WithEvents PenelTop As System.Windows.Forms.Panel
+    Friend WithEvents PanelTop As System.Windows.Forms.Panel
     Friend WithEvents dgvList As System.Windows.Forms.DataGridView
     Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
     Friend WithEvents PanelLeft As System.Windows.Forms.Panel
@@ -641,9 +641,9 @@ Partial Class frmMain
     Friend WithEvents cm項目追加 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cm項目編集 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cm項目削除 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnu項目区分1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu項目区切1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnu項目URL As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents cm項目区分1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cm項目区切1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents cm項目URL As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tool項目URL As System.Windows.Forms.ToolStripButton
     Friend WithEvents tool検索Btn As System.Windows.Forms.ToolStripButton
