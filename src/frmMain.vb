@@ -34,7 +34,7 @@ Public Class frmMain
         ItemCD 'C
     End Enum
 
-    Private ReadOnly m_strFormFont As Font = New Font("ＭＳ Ｐゴシック", 12.75F)
+    Private ReadOnly m_FormFont As Font = New Font("ＭＳ Ｐゴシック", 12.75F)
     Private ReadOnly m_strListCol As String = ""
     ''' <summary>
     ''' Row header text for dgvDetail in RowDetail order, indexed by row in dgvDetail_CellPainting.
@@ -59,7 +59,7 @@ Public Class frmMain
     ''' CInt throws if the 検索 入力欄幅 setting is not a number.
     ''' </summary>
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Me.Font = m_strFormFont
+        Me.Font = m_FormFont
         tool検索Text.Width = CInt(m_SearchTextBoxWidth)
         ' Mono lays an empty ToolStripTextBox out at the width of its text; the minimum keeps this width.
         tool検索Text.TextBox.MinimumSize = New Size(CInt(m_SearchTextBoxWidth), 0)
@@ -189,8 +189,8 @@ Public Class frmMain
         ' A Move result means DragDrop has already moved a clone under the target. Mono's DoDragDrop
         ' returns at once with None, so DragDrop removes the original itself; removing it again here
         ' does nothing.
-        Dim data As DragDropEffects = tv.DoDragDrop(e.Item, DragDropEffects.All)
-        If (data And DragDropEffects.Move) = DragDropEffects.Move Then
+        Dim effect As DragDropEffects = tv.DoDragDrop(e.Item, DragDropEffects.All)
+        If (effect And DragDropEffects.Move) = DragDropEffects.Move Then
             'ドラッグ・アンド・ドロップ時にノードを移動した時は、ドラッグ・元のノードを削除する
             tv.Nodes.Remove(DirectCast(e.Item, TreeNode))
         End If
@@ -388,9 +388,9 @@ Public Class frmMain
     Private Function FindAndReturnNode(ByRef tnc As TreeNodeCollection, ByVal intID As Integer) As TreeNode
         Dim n As TreeNode
         For Each n In tnc
-            Dim test As clsNodeItem
-            test = DirectCast(n.Tag, clsNodeItem)
-            If test.BunruiCD = intID Then
+            Dim item As clsNodeItem
+            item = DirectCast(n.Tag, clsNodeItem)
+            If item.BunruiCD = intID Then
                 Return n
             End If
         Next
@@ -411,9 +411,9 @@ Public Class frmMain
     Private Function SearchChildNodes(ByRef tn As TreeNode, ByVal intID As Integer) As TreeNode
         Dim n As TreeNode
         For Each n In tn.Nodes
-            Dim test As clsNodeItem
-            test = DirectCast(n.Tag, clsNodeItem)
-            If test.BunruiCD = intID Then
+            Dim item As clsNodeItem
+            item = DirectCast(n.Tag, clsNodeItem)
+            If item.BunruiCD = intID Then
                 Return n
             End If
             If n.Nodes.Count > 0 Then
@@ -1070,11 +1070,11 @@ Public Class frmMain
             ' Update_Komoku shows its own error and does not rethrow, so one failing URL does not
             ' end the run.
             Update_Komoku(itemCD, strUrl, strコメント, getdata)
-            Dim _KomokuCD As Integer
+            Dim _BunruiCD As Integer
             ' Page data must be stored first, because GetBunruiCD scores against the columns just
             ' written.
-            _KomokuCD = GetBunruiCD(itemCD)
-            Update_Komoku(itemCD, _KomokuCD)
+            _BunruiCD = GetBunruiCD(itemCD)
+            Update_Komoku(itemCD, _BunruiCD)
 
             statusProgress.Value = SetProgress(i, dt.Rows.Count - 1)
 
@@ -1178,49 +1178,49 @@ Public Class frmMain
         For i As Integer = 0 To dtKoumoku.Rows.Count - 1
 
             '明細当たり各カラムにあるかどうかを確認
-            Dim bln全角スペース含む As Boolean = False
+            Dim bln一致 As Boolean = False
             For j As Integer = 0 To NyuuryokuTAG.Length - 1
                 ' Empty tokens from repeated spaces are skipped.
                 If NyuuryokuTAG(j) <> "" Then
                     'TITLE
                     strPut = dtKoumoku.Rows(i).Item("TITLE").ToString
                     If strPut.IndexOf(NyuuryokuTAG(j)) > -1 Then
-                        bln全角スペース含む = True
+                        bln一致 = True
                     End If
 
                     'DESCRIPTION
                     strPut = dtKoumoku.Rows(i).Item("DESCRIPTION").ToString
                     If strPut.IndexOf(NyuuryokuTAG(j)) > -1 Then
-                        bln全角スペース含む = True
+                        bln一致 = True
                     End If
 
                     'KEYWORD
                     strPut = dtKoumoku.Rows(i).Item("KEYWORD").ToString
                     If strPut.IndexOf(NyuuryokuTAG(j)) > -1 Then
-                        bln全角スペース含む = True
+                        bln一致 = True
                     End If
 
                     'BODY
                     strPut = dtKoumoku.Rows(i).Item("BODY").ToString
                     If strPut.IndexOf(NyuuryokuTAG(j)) > -1 Then
-                        bln全角スペース含む = True
+                        bln一致 = True
                     End If
 
                     'コメント
                     strPut = dtKoumoku.Rows(i).Item("コメント").ToString
                     If strPut.IndexOf(NyuuryokuTAG(j)) > -1 Then
-                        bln全角スペース含む = True
+                        bln一致 = True
                     End If
 
                     'リンク
                     strPut = dtKoumoku.Rows(i).Item("LINKS").ToString
                     If strPut.IndexOf(NyuuryokuTAG(j)) > -1 Then
-                        bln全角スペース含む = True
+                        bln一致 = True
                     End If
                 End If
             Next
 
-            If bln全角スペース含む Then
+            If bln一致 Then
                 strPut = dtKoumoku.Rows(i).Item("ITEMCD").ToString
                 alsItemCD.Add(strPut)
             End If
@@ -1493,14 +1493,14 @@ Public Class frmMain
         Return dt
     End Function
     ''' <summary>
-    ''' intItemCDS is a comma-separated list such as "3,8,15", placed as-is inside IN (...).
+    ''' strItemCDS is a comma-separated list such as "3,8,15", placed as-is inside IN (...).
     ''' </summary>
-    Private Function Select_KomokuByItemCDS(ByVal intItemCDS As String) As DataTable
+    Private Function Select_KomokuByItemCDS(ByVal strItemCDS As String) As DataTable
         Dim strSQL As New System.Text.StringBuilder
 
         With strSQL
             .Append("SELECT * FROM T_KOMOKU ")
-            .AppendFormat(" Where ItemCD IN ({0}) ", intItemCDS)
+            .AppendFormat(" Where ItemCD IN ({0}) ", strItemCDS)
         End With
         Dim dt As DataTable = Select_Query(strSQL.ToString, C_BKCONN)
         Return dt
