@@ -400,8 +400,6 @@ Public Class frmMain
             Dim ntmp As TreeNode
             ntmp = SearchChildNodes(cn, intID)
             If Not ntmp Is Nothing Then
-                Dim cmp As clsNodeItem
-                cmp = DirectCast(ntmp.Tag, clsNodeItem)
                 Return ntmp
             End If
         Next
@@ -1239,22 +1237,17 @@ Public Class frmMain
                 strItemCD.Append(",")
             End If
         Next
-        Dim dgv As DataGridView
-        dgv = dgvList
-        dgv.Rows.Clear()
+        dgvList.Rows.Clear()
         ' With no match, the list stays empty and no IN query is run.
         If alsItemCD.Count > 0 Then
             Dim dt As DataTable
-            Dim itemCD As Integer
             dt = Select_KomokuByItemCDS(strItemCD.ToString)
             For i As Integer = 0 To dt.Rows.Count - 1
-                itemCD = CInt(alsItemCD(i))
-
-                dgv.Rows.Add()
-                dgv.Rows(i).Cells(0).Value = Convert.ToString(dt.Rows(i)("項目名"))
-                dgv.Rows(i).Cells(1).Value = Convert.ToString(dt.Rows(i)("TITLE"))
-                dgv.Rows(i).Cells(2).Value = Convert.ToString(dt.Rows(i)("URL"))
-                dgv.Rows(i).Cells(3).Value = Convert.ToString(dt.Rows(i)("ItemCD"))
+                dgvList.Rows.Add()
+                dgvList.Rows(i).Cells(0).Value = Convert.ToString(dt.Rows(i)("項目名"))
+                dgvList.Rows(i).Cells(1).Value = Convert.ToString(dt.Rows(i)("TITLE"))
+                dgvList.Rows(i).Cells(2).Value = Convert.ToString(dt.Rows(i)("URL"))
+                dgvList.Rows(i).Cells(3).Value = Convert.ToString(dt.Rows(i)("ItemCD"))
             Next
         End If
     End Sub
