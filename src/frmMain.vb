@@ -119,11 +119,11 @@ Public Class frmMain
         rootNode.Tag = New clsNodeItem(0, "Root", -1, "", 0)
 
         For i As Integer = 0 To dt.Rows.Count - 1
-            intBunruiCD = CInt(dt.Rows(i).Item(0))
-            strName = Convert.ToString(dt.Rows(i).Item(1))
-            intParentCD = CInt(dt.Rows(i).Item(2))
-            strTAG = Convert.ToString(dt.Rows(i).Item(3))
-            int表示順 = CInt(dt.Rows(i).Item(4))
+            intBunruiCD = CInt(dt.Rows(i).Item(RecBunrui.BUNRUICD))
+            strName = Convert.ToString(dt.Rows(i).Item(RecBunrui.名称))
+            intParentCD = CInt(dt.Rows(i).Item(RecBunrui.PARENTCD))
+            strTAG = Convert.ToString(dt.Rows(i).Item(RecBunrui.TAG))
+            int表示順 = CInt(dt.Rows(i).Item(RecBunrui.表示順))
 
 
             n = New TreeNode(strName)
@@ -552,10 +552,10 @@ Public Class frmMain
     ''' </summary>
     Private Sub Init一覧()
         With dgvList
-            .Columns.Add("col" & .Columns.Count.ToString(), "項目名"): .Columns(0).Width = 100
-            .Columns.Add("col" & .Columns.Count.ToString(), "ページタイトル"): .Columns(1).Width = 150
-            .Columns.Add("col" & .Columns.Count.ToString(), "URL"): .Columns(2).Width = 500
-            .Columns.Add("col" & .Columns.Count.ToString(), "ItemCD"): .Columns(3).Visible = False
+            .Columns.Add("col" & .Columns.Count.ToString(), "項目名"): .Columns(ColList.項目名).Width = 100
+            .Columns.Add("col" & .Columns.Count.ToString(), "ページタイトル"): .Columns(ColList.TITLE).Width = 150
+            .Columns.Add("col" & .Columns.Count.ToString(), "URL"): .Columns(ColList.URL).Width = 500
+            .Columns.Add("col" & .Columns.Count.ToString(), "ItemCD"): .Columns(ColList.ItemCD).Visible = False
 
             For irep As Integer = 0 To .Columns.Count - 1
                 .Columns(irep).DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopLeft
@@ -582,10 +582,10 @@ Public Class frmMain
             For i As Integer = 0 To dtBk.Rows.Count - 1
 
                 .Rows.Add()
-                .Rows(i).Cells(0).Value = Convert.ToString(dtBk.Rows(i)("項目名"))
-                .Rows(i).Cells(1).Value = Convert.ToString(dtBk.Rows(i)("TITLE"))
-                .Rows(i).Cells(2).Value = Convert.ToString(dtBk.Rows(i)("URL"))
-                .Rows(i).Cells(3).Value = Convert.ToString(dtBk.Rows(i)("ItemCD"))
+                .Rows(i).Cells(ColList.項目名).Value = Convert.ToString(dtBk.Rows(i)("項目名"))
+                .Rows(i).Cells(ColList.TITLE).Value = Convert.ToString(dtBk.Rows(i)("TITLE"))
+                .Rows(i).Cells(ColList.URL).Value = Convert.ToString(dtBk.Rows(i)("URL"))
+                .Rows(i).Cells(ColList.ItemCD).Value = Convert.ToString(dtBk.Rows(i)("ItemCD"))
 
             Next
         End With
@@ -606,7 +606,7 @@ Public Class frmMain
             With dgvList
                 _row = .HitTest(e.X, e.Y).RowIndex
                 If _row > -1 Then
-                    Dim _itemCD As Integer = CInt(.Rows(_row).Cells(3).Value)
+                    Dim _itemCD As Integer = CInt(.Rows(_row).Cells(ColList.ItemCD).Value)
 
                     .DoDragDrop(_itemCD, DragDropEffects.Move)
                 End If
@@ -620,8 +620,8 @@ Public Class frmMain
 
             ' dgvList uses FullRowSelect, so the URL cell is selected whenever its row is. With no
             ' selected row, SelectedRows(0) throws and the Catch shows the error.
-            If dgvList.Rows(dgvList.SelectedRows(0).Index).Cells(2).Selected Then
-                Dim url As String = Convert.ToString(dgvList.Rows(dgvList.SelectedRows(0).Index).Cells(2).Value)
+            If dgvList.Rows(dgvList.SelectedRows(0).Index).Cells(ColList.URL).Selected Then
+                Dim url As String = Convert.ToString(dgvList.Rows(dgvList.SelectedRows(0).Index).Cells(ColList.URL).Value)
 
                 System.Diagnostics.Process.Start(url)
             End If
@@ -658,7 +658,7 @@ Public Class frmMain
         ' Uses the first selected row; with FullRowSelect, a cell click selects its whole row.
         ' Column 3 holds the hidden ItemCD. A header click with no row selected shows nothing.
         If dgvList.SelectedRows.Count = 0 Then Exit Sub
-        Dim itemCD As Integer = CInt(dgvList.Rows(dgvList.SelectedRows(0).Index).Cells(3).Value)
+        Dim itemCD As Integer = CInt(dgvList.Rows(dgvList.SelectedRows(0).Index).Cells(ColList.ItemCD).Value)
 
         Dim dt As DataTable = Select_KomokuByItemCD(itemCD)
         Dim str As String
@@ -753,8 +753,8 @@ Public Class frmMain
             .AutoResizeRows(DataGridViewAutoSizeRowsMode.AllCells)
             ' Rows 10 and 11 are BODY and リンク, fixed at 100 pixels after autosizing. These indexes
             ' exist only once an item's 13 rows have been added.
-            .Rows(10).Height = 100
-            .Rows(11).Height = 100
+            .Rows(RowDetail.BODY).Height = 100
+            .Rows(RowDetail.リンク).Height = 100
 
 
         End With
@@ -855,10 +855,10 @@ Public Class frmMain
                 .g_WindowTitle = "編集"
                 ' The detail grid is read by the fixed row order of Set_明細: 0 項目名, 4 URL, 6 重要度, 7
                 ' コメント, 12 ItemCD.
-                .g_項目名 = Convert.ToString(dgvDetail.Rows(0).Cells(0).Value)
+                .g_項目名 = Convert.ToString(dgvDetail.Rows(RowDetail.項目名).Cells(0).Value)
                 ' 重要度 is displayed as 高/中/低 and mapped back to 3/2/1 here. An empty cell becomes
                 ' 0.
-                Dim str重要度 As String = Convert.ToString(dgvDetail.Rows(6).Cells(0).Value)
+                Dim str重要度 As String = Convert.ToString(dgvDetail.Rows(RowDetail.重要度).Cells(0).Value)
                 If str重要度 = "" Then
                     .g_重要度 = 0
                 Else
@@ -873,10 +873,10 @@ Public Class frmMain
                             .g_重要度 = 0
                     End Select
                 End If
-                .g_URL = Convert.ToString(dgvDetail.Rows(4).Cells(0).Value)
-                .g_コメント = Convert.ToString(dgvDetail.Rows(7).Cells(0).Value)
+                .g_URL = Convert.ToString(dgvDetail.Rows(RowDetail.URL).Cells(0).Value)
+                .g_コメント = Convert.ToString(dgvDetail.Rows(RowDetail.コメント).Cells(0).Value)
 
-                Dim itemCD As Integer = CInt(dgvDetail.Rows(12).Cells(0).Value)
+                Dim itemCD As Integer = CInt(dgvDetail.Rows(RowDetail.ItemCD).Cells(0).Value)
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
 
                     Update_Komoku(itemCD, .g_項目名, .g_重要度.ToString, .g_URL, .g_コメント)
@@ -903,11 +903,11 @@ Public Class frmMain
     Private Sub Delete項目()
         If (dgvDetail.Rows.Count > 0) Then
             ' Row 12 is the hidden ItemCD row added by Set_明細.
-            Dim itemCD As Integer = CInt(dgvDetail.Rows(12).Cells(0).Value)
+            Dim itemCD As Integer = CInt(dgvDetail.Rows(RowDetail.ItemCD).Cells(0).Value)
             If MessageBox.Show("選択項目を削除してよろしいですか？", Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                 Delete_KomokuByItemCD(itemCD)
                 For Each r As DataGridViewRow In dgvList.Rows
-                    If CStr(r.Cells(3).Value) = itemCD.ToString Then dgvList.Rows.Remove(r) : Exit For
+                    If CStr(r.Cells(ColList.ItemCD).Value) = itemCD.ToString Then dgvList.Rows.Remove(r) : Exit For
                 Next
 
                 dgvDetail.Rows.Clear()
@@ -1244,10 +1244,10 @@ Public Class frmMain
             dt = Select_KomokuByItemCDS(strItemCD.ToString)
             For i As Integer = 0 To dt.Rows.Count - 1
                 dgvList.Rows.Add()
-                dgvList.Rows(i).Cells(0).Value = Convert.ToString(dt.Rows(i)("項目名"))
-                dgvList.Rows(i).Cells(1).Value = Convert.ToString(dt.Rows(i)("TITLE"))
-                dgvList.Rows(i).Cells(2).Value = Convert.ToString(dt.Rows(i)("URL"))
-                dgvList.Rows(i).Cells(3).Value = Convert.ToString(dt.Rows(i)("ItemCD"))
+                dgvList.Rows(i).Cells(ColList.項目名).Value = Convert.ToString(dt.Rows(i)("項目名"))
+                dgvList.Rows(i).Cells(ColList.TITLE).Value = Convert.ToString(dt.Rows(i)("TITLE"))
+                dgvList.Rows(i).Cells(ColList.URL).Value = Convert.ToString(dt.Rows(i)("URL"))
+                dgvList.Rows(i).Cells(ColList.ItemCD).Value = Convert.ToString(dt.Rows(i)("ItemCD"))
             Next
         End If
     End Sub
