@@ -417,7 +417,7 @@ Partial Class frmMain
         'cm項目
         '
         Me.cm項目.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cm項目追加, Me.cm項目編集, Me.cm項目削除, Me.cm項目区切1, Me.cm項目URL})
-        Me.cm項目.Name = "ContextMenu"
+        Me.cm項目.Name = "cm項目"
         Me.cm項目.Size = New System.Drawing.Size(121, 98)
         '
         'cm項目追加
@@ -484,7 +484,7 @@ Partial Class frmMain
         'cm分類
         '
         Me.cm分類.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cm分類追加, Me.cm分類編集, Me.cm分類削除})
-        Me.cm分類.Name = "ContextMenu"
+        Me.cm分類.Name = "cm分類"
         Me.cm分類.Size = New System.Drawing.Size(99, 70)
         '
         'cm分類追加
